@@ -5,8 +5,8 @@ Public Class FormTemplate
         Dim fileNguon As String = ""
         SaveFileDialog1.Filter = "Testonline (*.doc)|*.doc"
         If (SaveFileDialog1.ShowDialog() = DialogResult.OK) Then
-            diachi = SaveFileDialog1.FileName.Substring(0, SaveFileDialog1.FileName.LastIndexOf("\"))
-            tenfile = SaveFileDialog1.FileName.Substring(SaveFileDialog1.FileName.LastIndexOf("\") + 1)
+            diachi = SaveFileDialog1.FileName.Substring(0, SaveFileDialog1.FileName.LastIndexOfAny("\/".ToCharArray))
+            tenfile = SaveFileDialog1.FileName.Substring(SaveFileDialog1.FileName.LastIndexOfAny("\/".ToCharArray) + 1)
             If tenfile <> "" Then
                 ' The list holds only 4 to 8, so choosing 5 copies Templates\Template5.dll from
                 ' the startup folder as the new exam file.

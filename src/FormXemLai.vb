@@ -267,10 +267,10 @@ Public Class FormXemLai
             OpenFileDialog1.FileName = ""
             OpenFileDialog1.Filter = "(*.tol)|*.tol"
             If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                ThongTin.tenCSDL = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
-                ' Keeps the trailing backslash so that pathDatabase & tenCSDL forms the full path
+                ThongTin.tenCSDL = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOfAny("\/".ToCharArray) + 1)
+                ' Keeps the trailing separator so that pathDatabase & tenCSDL forms the full path
                 ' again.
-                ThongTin.pathDatabase = OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+                ThongTin.pathDatabase = OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOfAny("\/".ToCharArray) + 1)
                 txtDataNamePath.Text = ThongTin.pathDatabase & ThongTin.tenCSDL
             End If
         Catch ex As Exception
