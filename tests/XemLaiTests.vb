@@ -1,0 +1,101 @@
+Imports System.Data.SQLite
+Imports System.Drawing
+Imports System.IO
+Imports System.Windows.Forms
+Imports Xunit
+
+Public Class XemLaiTests
+    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "bank-" & Guid.NewGuid().ToString("N")) & "/"
+
+    Public Sub New()
+        Directory.CreateDirectory(folder)
+    End Sub
+
+    Private Shared Function Png(ByVal width As Integer) As Byte()
+        Using bmp As New Bitmap(width, 5), ms As New MemoryStream
+            bmp.Save(ms, Imaging.ImageFormat.Png)
+            Return ms.ToArray()
+        End Using
+    End Function
+
+    ''' <summary>A bank made by Create_Database: question q has a picture q pixels wide, options
+    ''' 10 * q + i pixels wide, and answer "q-DA".</summary>
+    Private Function MakeBank(ByVal name As String, ParamArray options As Integer()) As String
+        ClassDatabase.Create_Database(name, folder)
+        Using con As New SQLiteConnection("data source=" & folder & name & ";Password=123")
+            con.Open()
+            For q As Integer = 1 To options.Length
+                Dim cmd As New SQLiteCommand("insert into CauHoi(MaCH, CauDan, DA) values(@m, @c, @d)", con)
+                cmd.Parameters.AddWithValue("@m", q)
+                cmd.Parameters.AddWithValue("@c", Png(q))
+                cmd.Parameters.AddWithValue("@d", q & "-DA")
+                cmd.ExecuteNonQuery()
+                For i As Integer = 1 To options(q - 1)
+                    cmd = New SQLiteCommand("insert into TraLoi(MaCTL, LuaChon, MaCH) values(@t, @l, @m)", con)
+                    cmd.Parameters.AddWithValue("@t", i)
+                    cmd.Parameters.AddWithValue("@l", Png(10 * q + i))
+                    cmd.Parameters.AddWithValue("@m", q)
+                    cmd.ExecuteNonQuery()
+                Next
+            Next
+        End Using
+        Return folder & name
+    End Function
+
+    Private Shared Function Table(ByVal form As FormXemLai) As Microsoft.Office.Interop.Word.Table
+        Return form.AxFramerControl1.ActiveDocument.Tables(1)
+    End Function
+
+    Private Shared Function Widths(ByVal table As Microsoft.Office.Interop.Word.Table, ByVal row As Integer) As Integer()
+        Return table.RowList(row - 1)(1).Pictures.Select(Function(p) p.Width).ToArray()
+    End Function
+
+    Private Shared Sub Review(ByVal form As FormXemLai, ByVal bank As String, ByVal rows As Integer)
+        ChooseFile(bank)
+        form.Button1.PerformClick()
+        Dim until As DateTime = DateTime.Now.AddSeconds(30)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop Until (form.Button1.Enabled AndAlso Table(form).Rows.Count = rows AndAlso CellText(Table(form), rows, 2) <> "") OrElse DateTime.Now > until
+    End Sub
+
+    <Fact>
+    Public Sub ReviewFillsEachBlockAndReloadsTheTemplateNextTime()
+        Dim form As New FormXemLai
+        form.Show()
+        Review(form, MakeBank("three.tol", 2, 4, 3), 30)
+        Dim t As Microsoft.Office.Interop.Word.Table = Table(form)
+        Assert.Equal(30, t.Rows.Count)
+        For q As Integer = 1 To 3
+            Dim first As Integer = (q - 1) * 10 + 1
+            Assert.Equal("Câu " & q, CellText(t, first, 1))
+            Assert.Equal({q}, Widths(t, first))
+            Dim count As Integer = {2, 4, 3}(q - 1)
+            For i As Integer = 1 To 8
+                Assert.Equal(If(i <= count, {10 * q + i}, New Integer() {}), Widths(t, first + i))
+            Next
+            Assert.Equal(q & "-DA", CellText(t, first + 9, 2))
+        Next
+        Assert.Empty(Directory.GetFiles(ThongTin.pathView))
+        Review(form, MakeBank("one.tol", 2), 10)
+        Assert.Equal(10, Table(form).Rows.Count)
+        Assert.Equal({11, 12}, Widths(Table(form), 2).Concat(Widths(Table(form), 3)))
+        form.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ReviewWithNoFileChosenShowsMessage()
+        Dim form As New FormXemLai
+        form.Show()
+        Dim shown As String = Nothing
+        WhenShown(Of Form4)(Sub(box)
+                                shown = box.lblMess.Text
+                                box.OK.PerformClick()
+                            End Sub)
+        ChooseFile(Nothing)
+        form.Button1.PerformClick()
+        Assert.Equal("Bạn chưa chọn tệp tin nào!", shown)
+        form.Dispose()
+    End Sub
+End Class
