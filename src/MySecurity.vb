@@ -117,7 +117,7 @@ Public Class MySecurity
 #Region "HAM MA HOA VA GIAI MA BO NHO"
     'Thuc hien ma hoa va giai ma tu mang Byte
     Public Shared Function EncryptOrDecryptBuffer(ByVal buff() As Byte, ByVal pass As String, ByVal Direction As CryptoAction) As Byte()
-        Dim en(buff.Length) As Byte
+        Dim en(buff.Length - 1) As Byte
         buff.CopyTo(en, 0)
         Return en
     End Function

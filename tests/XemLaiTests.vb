@@ -98,4 +98,58 @@ Public Class XemLaiTests
         Assert.Equal("Bạn chưa chọn tệp tin nào!", shown)
         form.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub ClosingGoesBackToFormMainWithTheExamReloaded()
+        ThongTin.pathSave = ""
+        Forms.FormMain.Hide()
+        Dim form As New FormXemLai
+        form.Show()
+        form.Close()
+        Assert.True(Forms.FormMain.Visible)
+        File.Copy(Path.Combine(Application.StartupPath, "Templates", "Template6.dll"), folder & "de.doc")
+        ThongTin.pathSave = folder & "de.doc"
+        form = New FormXemLai
+        form.Show()
+        form.Close()
+        Assert.Equal(8, Forms.FormMain.AxFramerControl1.ActiveDocument.Tables(1).Rows.Count)
+        Forms.FormMain.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub CreateDatabaseMakesAProtectedBankOnce()
+        ClassDatabase.Create_Database("new.tol", folder)
+        Using con As New SQLiteConnection("data source=" & folder & "new.tol;Password=123")
+            con.Open()
+            Dim names As New List(Of String)
+            Using read As SQLiteDataReader = New SQLiteCommand("select name from sqlite_master where type='table' order by name", con).ExecuteReader()
+                While read.Read()
+                    names.Add(read.GetString(0))
+                End While
+            End Using
+            Assert.Equal({"CauHoi", "TraLoi", "tblStore"}, names)
+        End Using
+        Using con As New SQLiteConnection("data source=" & folder & "new.tol")
+            con.Open()
+            Assert.ThrowsAny(Of Exception)(Function() New SQLiteCommand("select count(*) from CauHoi", con).ExecuteScalar())
+        End Using
+        Dim shown As String = Nothing
+        WhenShown(Of Form4)(Sub(box)
+                                shown = box.lblMess.Text
+                                box.OK.PerformClick()
+                            End Sub)
+        ClassDatabase.Create_Database("new.tol", folder)
+        Assert.Equal("Lỗi kết nối hoặc tên trùng, hãy xem trợ giúp!", shown)
+    End Sub
+
+    <Fact>
+    Public Sub CreateDirectoryMakesTheFolderAndDropsEmptyAndNamelessBanks()
+        ThongTin.pathDatabase = folder
+        File.WriteAllText(folder & "kept.tol", "x")
+        File.WriteAllText(folder & ".tol", "x")
+        File.WriteAllText(folder & "empty.tol", "")
+        ThongTin.CreateDirectory(folder & "view")
+        Assert.True(Directory.Exists(folder & "view"))
+        Assert.Equal({"kept.tol"}, Directory.GetFiles(folder).Select(Function(f) Path.GetFileName(f)))
+    End Sub
 End Class

@@ -180,7 +180,8 @@ Public Module UploadServer
                 Function(p)
                     Dim el As XElement = request.Element(XName.Get(p.Name, Tempuri))
                     If el Is Nothing Then Return Nothing
-                    Return New XmlSerializer(p.ParameterType, New XmlRootAttribute(p.Name) With {.Namespace = Tempuri}).Deserialize(el.CreateReader())
+                    If p.ParameterType Is GetType(Byte()) Then Return Convert.FromBase64String(el.Value)
+                    Return Convert.ChangeType(el.Value, p.ParameterType, Globalization.CultureInfo.InvariantCulture)
                 End Function).ToArray()
             Dim result As Object = method.Invoke(service, args)
             Dim response As New XElement(XName.Get(method.Name & "Response", Tempuri))
