@@ -188,6 +188,7 @@ Public Class Form2
 #End Region
 
     Private Sub MsgBox_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ModalBox.KeepOthersEnabled(Me)
 
     End Sub
 End Class

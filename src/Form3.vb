@@ -193,6 +193,7 @@ Public Class Form3
     End Sub
 
     Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        ModalBox.KeepOthersEnabled(Me)
 
     End Sub
 

@@ -59,22 +59,22 @@ Public Class FormMain
     End Sub
 
     Private Sub mnuDeThiMoi_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuDeThiMoi.Click
-        FormTemplate.ShowDialog(Me)
+        FormTemplate.Show()
     End Sub
 
     Private Sub mnuThemCauHoi_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuThemCauHoi.Click
-        FormThemCauHoi.ShowDialog(Me)
+        FormThemCauHoi.Show()
     End Sub
 
     Private Sub mnuXemLai_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuXemLai.Click
-        FormXemLai.ShowDialog(Me)
+        FormXemLai.Show()
     End Sub
 
     Private Sub mnuCauHinh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCauHinh.Click
-        CauHinhService.ShowDialog(Me)
+        CauHinhService.Show()
     End Sub
 
     Private Sub mnuUpload_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUpload.Click
-        FormUpload.ShowDialog(Me)
+        FormUpload.Show()
     End Sub
 End Class

@@ -16,10 +16,10 @@ Public Class FormUpload
     End Sub
 
     Private Sub btKichHoat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btKichHoat.Click
-        FormKichHoat.ShowDialog(Me)
+        FormKichHoat.Show()
     End Sub
 
     Private Sub btHuongDan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btHuongDan.Click
-        FormHuongDan.ShowDialog(Me)
+        FormHuongDan.Show()
     End Sub
 End Class
