@@ -156,20 +156,23 @@ Public Module UploadServer
         listener.Prefixes.Add("http://localhost:" & port & "/")
         listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
         listener.Start()
-        Dim worker As New Threading.Thread(
-            Sub()
-                While listener.IsListening
-                    Try
-                        Answer(service, listener.GetContext())
-                    Catch ex As HttpListenerException
-                    Catch ex As ObjectDisposedException
-                    End Try
-                End While
-            End Sub)
-        worker.IsBackground = True
-        worker.Start()
+        listener.BeginGetContext(AddressOf Serve, New Object() {listener, service})
         Return listener
     End Function
+
+    ''' <summary>Answers one call and waits for the next, until the listener is closed.</summary>
+    Private Sub Serve(ByVal result As IAsyncResult)
+        Dim state As Object() = CType(result.AsyncState, Object())
+        Dim listener As HttpListener = CType(state(0), HttpListener)
+        Dim context As HttpListenerContext
+        Try
+            context = listener.EndGetContext(result)
+            listener.BeginGetContext(AddressOf Serve, state)
+        Catch ex As Exception When TypeOf ex Is HttpListenerException OrElse TypeOf ex Is ObjectDisposedException
+            Return
+        End Try
+        Answer(CType(state(1), UploadService), context)
+    End Sub
 
     Private Sub Answer(ByVal service As UploadService, ByVal context As HttpListenerContext)
         Dim body As String
