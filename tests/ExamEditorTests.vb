@@ -59,13 +59,9 @@ Public Class ExamEditorTests
         OpenExam(4)
         Dim form As New FormThemCauHoi
         form.Show()
-        Dim shown As String = Nothing
-        WhenShown(Of Form4)(Sub(box)
-                                shown = box.lblMess.Text
-                                box.OK.PerformClick()
-                            End Sub)
+        ClickOk(Of Form4)()
         form.btThem.PerformClick()
-        Assert.Equal("Bạn chưa nhập số câu hỏi ?", shown)
+        Assert.Equal("Bạn chưa nhập số câu hỏi ?", Message)
         Assert.Equal(6, Table().Rows.Count)
         Assert.False(Press(form, "TextSoCauHoi_KeyPress", "a"c))
         Assert.True(Press(form, "TextSoCauHoi_KeyPress", "7"c))

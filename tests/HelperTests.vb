@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
@@ -48,10 +47,6 @@ Public Class HelperTests
         Assert.Equal("Đápán", ChuanHoa.ChuanHoaTemplate("Đáp án*"))
     End Sub
 
-    Private Shared Function Button(ByVal box As Form, ByVal name As String) As Button
-        Return CType(box.GetType().GetField("_" & name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box), Button)
-    End Function
-
     ''' <summary>Shows a box through its class, tries to close it from the title bar, then clicks
     ''' the button; returns what the box answered.</summary>
     Private Shared Function Answer(Of T As Form)(ByVal show As Func(Of DialogResult), ByVal click As String) As DialogResult
@@ -59,7 +54,7 @@ Public Class HelperTests
         WhenShown(Of T)(Sub(box)
                             box.Close()
                             refused = box.Visible AndAlso Not box.IsDisposed
-                            Button(box, click).PerformClick()
+                            Field(Of Button)(box, click).PerformClick()
                         End Sub)
         Dim result As DialogResult = show()
         Assert.True(refused)

@@ -47,14 +47,10 @@ Public Class ServerTests
         ChooseFile(file)
         form.btChon.PerformClick()
         Assert.Equal(file, form.txtFile.Text)
-        Dim shown As String = Nothing
-        WhenShown(Of Form5)(Sub(box)
-                                shown = box.lblMess.Text
-                                box.OK.PerformClick()
-                            End Sub)
+        ClickOk(Of Form5)()
         form.btUpload.PerformClick()
         Assert.Equal(IO.File.ReadAllBytes(file), IO.File.ReadAllBytes(Path.Combine(server.Folder, "Files", Path.GetFileName(file))))
-        Assert.Equal("Đã upload xong " & Path.GetFileName(file), shown)
+        Assert.Equal("Đã upload xong " & Path.GetFileName(file), Message)
         form.Dispose()
     End Sub
 

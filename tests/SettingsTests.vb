@@ -6,18 +6,9 @@ Public Class SettingsTests
     Implements IClassFixture(Of ServerFixture)
 
     Private ReadOnly settings As Global.TestOnlineSupport.My.MySettings = Global.TestOnlineSupport.My.MySettings.Default
-    Private shown As String
-
     Public Sub New(ByVal server As ServerFixture)
         settings.URL = ServerFixture.Url
         settings.UseProxy = False
-    End Sub
-
-    Private Sub Answer(Of T As Form)()
-        WhenShown(Of T)(Sub(box)
-                            shown = CType(box.GetType().GetField("_lblMess", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box), Label).Text
-                            CType(box.GetType().GetField("_OK", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box), Button).PerformClick()
-                        End Sub)
     End Sub
 
     <Fact>
@@ -25,23 +16,23 @@ Public Class SettingsTests
         Dim form As New CauHinhService
         form.Show()
         form.txtURL.Text = "http://localhost:8732"
-        Answer(Of Form5)()
+        ClickOk(Of Form5)()
         form.btCapNhat.PerformClick()
         Assert.Equal(ServerFixture.Url, settings.URL)
-        Assert.Equal("Đã cập nhật thành công", shown)
+        Assert.Equal("Đã cập nhật thành công", Message)
         Assert.True(form.IsDisposed)
         form = New CauHinhService
         form.Show()
         form.txtURL.Text = "http://localhost:8733/"
-        Answer(Of Form5)()
+        ClickOk(Of Form5)()
         form.btCapNhat.PerformClick()
         Assert.Equal("http://localhost:8733/UploadService.asmx", settings.URL)
-        Assert.Equal("Lỗi, không thể cập nhật service. Hãy kiếm tra lại!", shown)
+        Assert.Equal("Lỗi, không thể cập nhật service. Hãy kiếm tra lại!", Message)
         Assert.False(form.IsDisposed)
         form.txtURL.Text = ""
-        Answer(Of Form4)()
+        ClickOk(Of Form4)()
         form.btCapNhat.PerformClick()
-        Assert.Equal("Cần thiết lập địa chỉ Server!", shown)
+        Assert.Equal("Cần thiết lập địa chỉ Server!", Message)
         form.Dispose()
     End Sub
 
@@ -57,9 +48,9 @@ Public Class SettingsTests
         form.txtProxy.Text = "proxy.local"
         form.txtPort.Text = "3128"
         form.txtURL.Text = "http://localhost:8733"
-        Answer(Of Form5)()
+        ClickOk(Of Form5)()
         form.GetType().GetMethod("txtURL_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, New KeyEventArgs(Keys.Enter)})
-        Assert.Equal("Đã cập nhật thành công", shown)
+        Assert.Equal("Đã cập nhật thành công", Message)
         Assert.Equal("http://localhost:8733/UploadService.asmx", settings.URL)
         Assert.True(settings.UseProxy)
         Assert.Equal("proxy.local", settings.Proxy)

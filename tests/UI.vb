@@ -18,6 +18,23 @@ Module UI
         timer.Start()
     End Sub
 
+    ''' <summary>The text of the last box that ClickOk answered.</summary>
+    Public Message As String
+
+    ''' <summary>Clicks OK on the next message box of type T and keeps its text in Message.</summary>
+    Sub ClickOk(Of T As Form)()
+        Message = Nothing
+        WhenShown(Of T)(Sub(box)
+                            Message = Field(Of Label)(box, "lblMess").Text
+                            Field(Of Button)(box, "OK").PerformClick()
+                        End Sub)
+    End Sub
+
+    ''' <summary>A control of a box by its designer name (the four box forms share no type).</summary>
+    Function Field(Of C)(ByVal box As Form, ByVal name As String) As C
+        Return CType(box.GetType().GetField("_" & name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box), C)
+    End Function
+
     ''' <summary>Answers the next file dialog with the given path, or cancels it for Nothing.</summary>
     Sub ChooseFile(ByVal path As String)
         Dim timer As New Timer With {.Interval = 50}

@@ -88,14 +88,10 @@ Public Class XemLaiTests
     Public Sub ReviewWithNoFileChosenShowsMessage()
         Dim form As New FormXemLai
         form.Show()
-        Dim shown As String = Nothing
-        WhenShown(Of Form4)(Sub(box)
-                                shown = box.lblMess.Text
-                                box.OK.PerformClick()
-                            End Sub)
+        ClickOk(Of Form4)()
         ChooseFile(Nothing)
         form.Button1.PerformClick()
-        Assert.Equal("Bạn chưa chọn tệp tin nào!", shown)
+        Assert.Equal("Bạn chưa chọn tệp tin nào!", Message)
         form.Dispose()
     End Sub
 
@@ -133,13 +129,9 @@ Public Class XemLaiTests
             con.Open()
             Assert.ThrowsAny(Of Exception)(Function() New SQLiteCommand("select count(*) from CauHoi", con).ExecuteScalar())
         End Using
-        Dim shown As String = Nothing
-        WhenShown(Of Form4)(Sub(box)
-                                shown = box.lblMess.Text
-                                box.OK.PerformClick()
-                            End Sub)
+        ClickOk(Of Form4)()
         ClassDatabase.Create_Database("new.tol", folder)
-        Assert.Equal("Lỗi kết nối hoặc tên trùng, hãy xem trợ giúp!", shown)
+        Assert.Equal("Lỗi kết nối hoặc tên trùng, hãy xem trợ giúp!", Message)
     End Sub
 
     <Fact>
