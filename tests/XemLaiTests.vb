@@ -125,6 +125,7 @@ Public Class XemLaiTests
             End Using
             Assert.Equal({"CauHoi", "TraLoi", "tblStore"}, names)
         End Using
+        Assert.NotEqual("SQLite format 3", System.Text.Encoding.ASCII.GetString(File.ReadAllBytes(folder & "new.tol"), 0, 15))
         Using con As New SQLiteConnection("data source=" & folder & "new.tol")
             con.Open()
             Assert.ThrowsAny(Of Exception)(Function() New SQLiteCommand("select count(*) from CauHoi", con).ExecuteScalar())
