@@ -10,9 +10,16 @@ Public Class FormUpload
 
     Private Sub btUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btUpload.Click
         Dim up As New UploadProxy
-        up.LocalFilePath = txtFile.Text
-        up.Upload()
-        MyHoanThanh.Show("Đã upload xong " & IO.Path.GetFileName(txtFile.Text), "TestOnlineSupport")
+        If txtFile.Text.Trim = "" Then
+            MyDongYHuyBo_3.Show("Bạn chưa chọn tệp tin nào!", "")
+        ElseIf Not up.Ping() Then
+            MyError.Show("Lỗi, không thể cập nhật service. Hãy kiếm tra lại!")
+        Else
+            ' Upload shows its own error for a file that cannot be read.
+            up.LocalFilePath = txtFile.Text
+            up.Upload()
+            If IO.File.Exists(txtFile.Text) Then MyHoanThanh.Show("Đã upload xong " & IO.Path.GetFileName(txtFile.Text), "TestOnlineSupport")
+        End If
     End Sub
 
     Private Sub btKichHoat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btKichHoat.Click

@@ -54,6 +54,42 @@ Public Class ServerTests
         form.Dispose()
     End Sub
 
+    ''' <summary>Clicks Upload, answering every box it shows; returns their texts in order (a
+    ''' standard MessageBox by its type name).</summary>
+    Private Shared Function UploadBoxes(ByVal form As FormUpload) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso f.Modal).ToList()
+                    If TypeOf box Is Form4 OrElse TypeOf box Is Form5 Then
+                        texts.Add(Field(Of Label)(box, "lblMess").Text)
+                        Field(Of Button)(box, "OK").PerformClick()
+                    Else
+                        texts.Add(box.GetType().Name)
+                        box.Close()
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        form.btUpload.PerformClick()
+        timer.Dispose()
+        Return texts
+    End Function
+
+    <Fact>
+    Public Sub UploadScreenShowsNoSuccessWhenNothingWasSent()
+        Dim form As New FormUpload
+        form.Show()
+        Assert.Equal({"Bạn chưa chọn tệp tin nào!"}, UploadBoxes(form))
+        form.txtFile.Text = Path.Combine(server.Folder, "missing.tol")
+        Assert.Equal({"MessageBoxForm"}, UploadBoxes(form))
+        form.txtFile.Text = TempFile(100)
+        Global.TestOnlineSupport.My.MySettings.Default.URL = "http://localhost:8733/UploadService.asmx"
+        Assert.Equal({"Lỗi, không thể cập nhật service. Hãy kiếm tra lại!"}, UploadBoxes(form))
+        form.Dispose()
+    End Sub
+
     <Fact>
     Public Sub AccountCallsAnswerFromTheServerTables()
         Dim up As New UploadProxy
