@@ -22,6 +22,13 @@ Namespace My
             End If
         End Sub
 
+        ' For Mono, which saves a default value that was never assigned as an empty one.
+        Private Sub AssignBeforeSaving(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each value As Global.System.Configuration.SettingsPropertyValue In PropertyValues
+                value.PropertyValue = value.PropertyValue
+            Next
+        End Sub
+
         Public Shared ReadOnly Property [Default]() As MySettings
             Get
                 If Not addedHandler Then
