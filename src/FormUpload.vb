@@ -15,10 +15,13 @@ Public Class FormUpload
         ElseIf Not up.Ping() Then
             MyError.Show("Lỗi, không thể cập nhật service. Hãy kiếm tra lại!")
         Else
-            ' Upload shows its own error for a file that cannot be read.
             up.LocalFilePath = txtFile.Text
-            up.Upload()
-            If IO.File.Exists(txtFile.Text) Then MyHoanThanh.Show("Đã upload xong " & IO.Path.GetFileName(txtFile.Text), "TestOnlineSupport")
+            Try
+                up.Upload()
+                MyHoanThanh.Show("Đã upload xong " & IO.Path.GetFileName(txtFile.Text), "TestOnlineSupport")
+            Catch ex As Exception
+                ' Upload has shown its own error (a file that cannot be read, a server that stopped).
+            End Try
         End If
     End Sub
 

@@ -51,7 +51,7 @@ Public Class UploadProxy
                 ' Lặp cho đến khi đọc toàn bộ dữ liệu
                 Do
                     ' Đọc dữ liệu
-                    BytesReadThisTime = MyFileStream.Read(buffer, 0, ChunkSize)
+                    BytesReadThisTime = MyFileStream.Read(buffer, 0, buffer.Length)
                     ' Kiểm tra file cuối cùng có kích thước bé hơn
                     If BytesReadThisTime <> buffer.Length Then
                         'this is not the most effecient way to get the last chunk, but will do.
@@ -66,13 +66,14 @@ Public Class UploadProxy
                         ' Thay đổi số byte đã upload
                         BytesRead += BytesReadThisTime
                     Catch localException As Exception
-                        ' Lỗi thì down Byte đã upload xuống để Re-UP
-                        BytesRead -= BytesReadThisTime
+                        ' Lỗi thì đọc lại Chunk từ Byte đã upload để Re-UP
+                        MyFileStream.Position = BytesRead
                         Retries += 1
                         If Retries > MaxRetries Then
                             MyFileStream.Close()
                             Throw New Exception(String.Format("Có lỗi trong quá trình Upload. " & vbLf & "{0}", localException.ToString()))
                         End If
+                        Continue Do
                     End Try
                     If BytesReadThisTime < ChunkSize Then
                         ' Khi upload xong thì break
@@ -81,9 +82,10 @@ Public Class UploadProxy
                 Loop While BytesReadThisTime > 0
                 MyFileStream.Close()
             End Using
-            ' Xử lý lỗi
+            ' Xử lý lỗi: báo lỗi rồi chuyển cho nơi gọi
         Catch localException1 As Exception
             MessageBox.Show(localException1.Message)
+            Throw
         End Try
     End Sub
     ''' <summary>

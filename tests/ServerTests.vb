@@ -85,9 +85,31 @@ Public Class ServerTests
         form.txtFile.Text = Path.Combine(server.Folder, "missing.tol")
         Assert.Equal({"MessageBoxForm"}, UploadBoxes(form))
         form.txtFile.Text = TempFile(100)
+        Directory.CreateDirectory(Path.Combine(server.Folder, "Files", Path.GetFileName(form.txtFile.Text)))
+        Assert.Equal({"MessageBoxForm"}, UploadBoxes(form))
         Global.TestOnlineSupport.My.MySettings.Default.URL = "http://localhost:8733/UploadService.asmx"
         Assert.Equal({"Lỗi, không thể cập nhật service. Hãy kiếm tra lại!"}, UploadBoxes(form))
         form.Dispose()
+    End Sub
+
+    ''' <summary>The server's client whose second request fails, as a timed-out chunk would.</summary>
+    Private Class SecondRequestFails
+        Inherits MyService.UploadService
+        Private requests As Integer
+
+        Protected Overrides Function GetWebRequest(ByVal uri As Uri) As WebRequest
+            requests += 1
+            If requests = 2 Then Throw New WebException("timeout")
+            Return MyBase.GetWebRequest(uri)
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub UploadSendsAgainAChunkThatFailed()
+        Dim file As String = TempFile(40 * 1024)
+        Dim up As New UploadProxy With {.LocalFilePath = file, .WebService = New SecondRequestFails With {.Url = ServerFixture.Url}}
+        up.Upload()
+        Assert.Equal(IO.File.ReadAllBytes(file), IO.File.ReadAllBytes(Path.Combine(server.Folder, "Files", Path.GetFileName(file))))
     End Sub
 
     <Fact>
