@@ -57,6 +57,7 @@ Public Class FormXemLai
             AxFramerControl1.Toolbars = False
 
         Catch ex As Exception
+            MyError.Show(ex.Message, "TestOnlineSupport")
             AxFramerControl1.Dispose()
         End Try
 
@@ -210,17 +211,19 @@ Public Class FormXemLai
                     objApp.Selection.InlineShapes.AddPicture(ThongTin.pathView + NameImage + ".png")
                     rowQuestion = rowQuestion + 1
                 End While
+                read2.Close()
+                command2.Dispose()
                 rowQuestion = 0
                 ' The tenth row of the block holds the answer text from column DA.
                 tablle.Cell(rowStar + 9, 2).Range.Text = CType(read.Item("DA"), String)
             End If
+            read.Close()
+            command.Dispose()
             ' Advances even when no question row is found, so later questions stay in their own
             ' blocks.
             rowStar = rowStar + 10
             ProgressBar1.Value = i1
         Next
-        command2.Dispose()
-        command.Dispose()
         connec.Close()
         ProgressBar1.Minimum = 0
         ProgressBar1.Visible = False
@@ -259,6 +262,10 @@ Public Class FormXemLai
             DeleteFolderAndFile()
             Button1.Enabled = True
         Catch ex As Exception
+            If connec IsNot Nothing Then connec.Close()
+            GroupBox1.Enabled = True
+            Button1.Enabled = True
+            MyError.Show(ex.Message, "TestOnlineSupport")
         End Try
 
     End Sub
@@ -278,10 +285,9 @@ Public Class FormXemLai
         End Try
         Try
             If txtDataNamePath.Text.Trim <> "" Then
-                ' The review runs on a separate thread so the form stays responsive while the
-                ' document fills.
-                Dim th As New Threading.Thread(AddressOf Thre)
-                th.Start()
+                ' The review runs on the form's own thread, which drives the document control; Button1
+                ' stays disabled until it ends.
+                Thre()
             Else
                 Dim btn As System.Windows.Forms.DialogResult = MyDongYHuyBo_3.Show("Bạn chưa chọn tệp tin nào!", "")
             End If

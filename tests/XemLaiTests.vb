@@ -50,21 +50,19 @@ Public Class XemLaiTests
         Return table.RowList(row - 1)(1).Pictures.Select(Function(p) p.Width).ToArray()
     End Function
 
-    Private Shared Sub Review(ByVal form As FormXemLai, ByVal bank As String, ByVal rows As Integer)
+    ''' <summary>Chooses the bank and clicks Xem lại; the review has ended when the click returns,
+    ''' since it runs on the form's own thread.</summary>
+    Private Shared Sub Review(ByVal form As FormXemLai, ByVal bank As String)
         ChooseFile(bank)
         form.Button1.PerformClick()
-        Dim until As DateTime = DateTime.Now.AddSeconds(30)
-        Do
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop Until (form.Button1.Enabled AndAlso Table(form).Rows.Count = rows AndAlso CellText(Table(form), rows, 2) <> "") OrElse DateTime.Now > until
+        Assert.True(form.Button1.Enabled AndAlso form.GroupBox1.Enabled)
     End Sub
 
     <Fact>
     Public Sub ReviewFillsEachBlockAndReloadsTheTemplateNextTime()
         Dim form As New FormXemLai
         form.Show()
-        Review(form, MakeBank("three.tol", 2, 4, 3), 30)
+        Review(form, MakeBank("three.tol", 2, 4, 3))
         Dim t As Microsoft.Office.Interop.Word.Table = Table(form)
         Assert.Equal(30, t.Rows.Count)
         For q As Integer = 1 To 3
@@ -78,9 +76,20 @@ Public Class XemLaiTests
             Assert.Equal(q & "-DA", CellText(t, first + 9, 2))
         Next
         Assert.Empty(Directory.GetFiles(ThongTin.pathView))
-        Review(form, MakeBank("one.tol", 2), 10)
+        Review(form, MakeBank("one.tol", 2))
         Assert.Equal(10, Table(form).Rows.Count)
         Assert.Equal({11, 12}, Widths(Table(form), 2).Concat(Widths(Table(form), 3)))
+        form.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ReviewOfAFileThatIsNoBankShowsTheError()
+        Dim form As New FormXemLai
+        form.Show()
+        File.WriteAllText(folder & "broken.tol", "x")
+        ClickOk(Of Form4)()
+        Review(form, folder & "broken.tol")
+        Assert.NotNull(Message)
         form.Dispose()
     End Sub
 
