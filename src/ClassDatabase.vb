@@ -10,7 +10,7 @@ Module ClassDatabase
         Dim command As SQLiteCommand
         Dim SQLs As String
 
-        SQLs = "data source=" + pathFolder + TenMon + ";Password=123"
+        SQLs = "data source=" + pathFolder + TenMon + ";Password=" + My.Settings.DatabasePassword
         DBConn = New SQLiteConnection(SQLs)
         Try
             DBConn.Open()

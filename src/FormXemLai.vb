@@ -70,7 +70,7 @@ Public Class FormXemLai
     End Sub
     Private Sub LoadDataTable(ByVal pathFolder As String, ByVal tenmon As String)
         ' The file is opened as an SQLite database with a password in the connection string.
-        strSelecet = "data source=" & pathFolder & tenmon & ";password=123"
+        strSelecet = "data source=" & pathFolder & tenmon & ";password=" & My.Settings.DatabasePassword
         connec = New SQLiteConnection(strSelecet)
         strSelecet = "select mach from cauhoi"
         ada = New SQLiteDataAdapter(strSelecet, connec)
@@ -169,7 +169,7 @@ Public Class FormXemLai
         Dim rowQuestion As Integer = 0
         Dim binary1, binary2 As Byte()
         Dim file1 As System.IO.FileStream
-        strSelecet = "data source=" & pathFolder & tenmon & ";password=123"
+        strSelecet = "data source=" & pathFolder & tenmon & ";password=" & My.Settings.DatabasePassword
         connec = New SQLiteConnection(strSelecet)
         connec.Open()
         ProgressBar1.Visible = True

@@ -142,6 +142,18 @@ Public Class XemLaiTests
         ClickOk(Of Form4)()
         ClassDatabase.Create_Database("new.tol", folder)
         Assert.Equal("Lỗi kết nối hoặc tên trùng, hãy xem trợ giúp!", Message)
+        Dim settings As Global.TestOnlineSupport.My.MySettings = Global.TestOnlineSupport.My.MySettings.Default
+        Dim password As Object = settings("DatabasePassword")
+        settings("DatabasePassword") = "khac"
+        Try
+            ClassDatabase.Create_Database("other.tol", folder)
+        Finally
+            settings("DatabasePassword") = password
+        End Try
+        Using con As New SQLiteConnection("data source=" & folder & "other.tol;Password=khac")
+            con.Open()
+            Assert.Equal(0L, New SQLiteCommand("select count(*) from CauHoi", con).ExecuteScalar())
+        End Using
     End Sub
 
     <Fact>

@@ -86,6 +86,14 @@ Namespace My
                 Me("Port") = value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("123")> _
+        Public ReadOnly Property DatabasePassword() As String
+            Get
+                Return CType(Me("DatabasePassword"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
