@@ -111,6 +111,7 @@ Public Class MySecurity
         Catch exp As Exception
             If fsInput IsNot Nothing Then fsInput.Close()
             If fsOutput IsNot Nothing Then fsOutput.Close()
+            Throw
         End Try
     End Sub
 #End Region
@@ -163,6 +164,7 @@ Public Class MySecurity
         Catch exp As Exception
             If fsInput IsNot Nothing Then fsInput.Close()
             If fsOutput IsNot Nothing Then fsOutput.Close()
+            Throw
         End Try
     End Function
 
