@@ -130,6 +130,7 @@ Public Class Form2
             End If
 
             Str = CStr(MKey.GetValue(ValueName))
+            MKey.Close()
 
         Catch ex As Exception
 

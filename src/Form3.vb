@@ -140,6 +140,7 @@ Public Class Form3
             End If
 
             Result = RegKey.GetValue(ValueName)
+            RegKey.Close()
 
         Catch ex As Exception
 

@@ -37,12 +37,13 @@ Friend Class MyDongYHuyBo
     End Function
 
     ''' <summary>
-    ''' This overload and the next play no sound.
+    ''' This overload and the next show the icon and play its sound.
     ''' </summary>
     Public Overloads Shared Function Show(ByVal Text As String, ByVal Caption As String, ByVal Buttons As MessageBoxButtons, ByVal Icon As MessageBoxIcon) As DialogResult
         Dim MsgBox As New Form2
         MsgBox.lblMess.Text = Text
         MsgBox.Title = Caption
+        MsgBox.PictureBox1.Image = MsgBox.GetIcon(Icon)?.ToBitmap()
         MsgBox.ShowDialog()
         Return MsgBox.Result
     End Function
@@ -51,6 +52,7 @@ Friend Class MyDongYHuyBo
         Dim MsgBox As New Form2
         MsgBox.lblMess.Text = Text
         MsgBox.Title = Caption
+        MsgBox.PictureBox1.Image = MsgBox.GetIcon(Icon)?.ToBitmap()
         ' A default button index with no matching entry selects nothing.
         MsgBox.SetDefaultButton(DefaultButton)
         MsgBox.ShowDialog()

@@ -55,7 +55,8 @@ Friend Class MyDongYHuyBo_2
 
         msg.Title = Caption
 
-        ' No sound is played in this overload, unlike the shorter ones.
+        ' The icon replaces the picture, and its sound is played.
+        msg.PictureBox1.Image = msg.GetIcon(Icon)?.ToBitmap()
         msg.ShowDialog()
 
         Return msg.Result
@@ -69,6 +70,7 @@ Friend Class MyDongYHuyBo_2
         msg.lblMess.Text = Text
 
         msg.Title = Caption
+        msg.PictureBox1.Image = msg.GetIcon(Icon)?.ToBitmap()
 
         ' Runs before the form is shown; an out-of-range choice is ignored inside
         ' SetDefaultButton.

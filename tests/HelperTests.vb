@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
@@ -69,5 +70,31 @@ Public Class HelperTests
         Assert.Equal(DialogResult.OK, Answer(Of Form4)(Function() MyDongYHuyBo_3.Show("Chú ý", "TestOnlineSupport"), "OK"))
         Assert.Equal(DialogResult.OK, Answer(Of Form5)(Function() MyHoanThanh.Show("Xong", "TestOnlineSupport"), "OK"))
         Assert.Equal(DialogResult.OK, Answer(Of Form4)(Function() MyError.Show("Lỗi", "TestOnlineSupport"), "OK"))
+    End Sub
+
+    ''' <summary>Shows a box through its class and returns the picture it shows, or for Form5,
+    ''' which has none, its window icon as a picture.</summary>
+    Private Shared Function Shown(Of T As Form)(ByVal show As Action) As Bitmap
+        Dim picture As Bitmap = Nothing
+        WhenShown(Of T)(Sub(box)
+                            picture = If(TypeOf box Is Form5, box.Icon.ToBitmap(), New Bitmap(Field(Of PictureBox)(box, "PictureBox1").Image))
+                            Field(Of Button)(box, "OK").PerformClick()
+                        End Sub)
+        show()
+        Return picture
+    End Function
+
+    Private Shared Sub AssertSame(ByVal expected As Icon, ByVal picture As Bitmap)
+        Dim icon As Bitmap = expected.ToBitmap()
+        Assert.Equal(icon.Size, picture.Size)
+        Assert.True(Enumerable.Range(0, icon.Width * icon.Height).All(Function(i) icon.GetPixel(i Mod icon.Width, i \ icon.Width) = picture.GetPixel(i Mod icon.Width, i \ icon.Width)))
+    End Sub
+
+    <Fact>
+    Public Sub BoxesShowTheIconTheirCallerNames()
+        AssertSame(SystemIcons.Question, Shown(Of Form2)(Sub() MyDongYHuyBo.Show("Xóa?", "", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)))
+        AssertSame(SystemIcons.Warning, Shown(Of Form3)(Sub() MyDongYHuyBo_2.Show("Lưu?", "", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)))
+        AssertSame(SystemIcons.Error, Shown(Of Form4)(Sub() MyError.Show("Lỗi", "", MessageBoxButtons.OK, MessageBoxIcon.Error)))
+        AssertSame(SystemIcons.Information, Shown(Of Form5)(Sub() MyHoanThanh.Show("Xong", "", MessageBoxButtons.OK, MessageBoxIcon.Information)))
     End Sub
 End Class
