@@ -5,16 +5,17 @@ Public Class FormThemCauHoi
     End Sub
     Private Sub TextSoCauHoi_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextSoCauHoi.KeyDown
         ' Pressing Enter in the box is handled the same way as the Thêm button.
+        Dim soCauHoi As Integer
         If e.KeyCode = Keys.Enter Then
-            If TextSoCauHoi.Text <> "" Then
+            If Integer.TryParse(TextSoCauHoi.Text.Trim, soCauHoi) Then
                 ' The button stays disabled while Start_AddRow runs and is enabled again
                 ' afterwards.
                 btThem.Enabled = False
-                FormMain.Start_AddRow(Convert.ToInt32(TextSoCauHoi.Text.Trim))
+                FormMain.Start_AddRow(soCauHoi)
                 btThem.Enabled = True
             Else
-                ' An empty box shows a message and puts focus back in the box instead of adding
-                ' rows.
+                ' An empty box, or pasted text that is no number, shows a message and puts focus
+                ' back in the box instead of adding rows.
                 Dim vitu35 As System.Windows.Forms.DialogResult = MyDongYHuyBo_3.Show("Bạn chưa nhập số câu hỏi ?", "TestOnlineSupport")
                 TextSoCauHoi.Focus()
             End If
@@ -40,9 +41,10 @@ Public Class FormThemCauHoi
         End If
     End Sub
     Private Sub btThem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btThem.Click
-        If TextSoCauHoi.Text <> "" Then
+        Dim soCauHoi As Integer
+        If Integer.TryParse(TextSoCauHoi.Text.Trim, soCauHoi) Then
             btThem.Enabled = False
-            FormMain.Start_AddRow(Convert.ToInt32(TextSoCauHoi.Text.Trim))
+            FormMain.Start_AddRow(soCauHoi)
             btThem.Enabled = True
         Else
             Dim vitu35 As System.Windows.Forms.DialogResult = MyDongYHuyBo_3.Show("Bạn chưa nhập số câu hỏi ?", "TestOnlineSupport")

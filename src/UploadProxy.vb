@@ -103,7 +103,7 @@ Public Class UploadProxy
             Else : Return False
             End If
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
@@ -116,7 +116,7 @@ Public Class UploadProxy
         Try
             WebService.XoaFile(tenFile)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
