@@ -9,7 +9,7 @@ Public Class CauHinhService
     Private Sub btCapNhat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCapNhat.Click
         If txtURL.Text = "" Then
 
-            Dim kq = MyError.Show("Cần thiết lập địa chỉ Server!")
+            MyError.Show("Cần thiết lập địa chỉ Server!")
         Else
             If Not txtURL.Text.EndsWith("UploadService.asmx") Then
 
@@ -39,7 +39,7 @@ Public Class CauHinhService
 
             Else
 
-                Dim kq = MyHoanThanh.Show("Lỗi, không thể cập nhật service. Hãy kiếm tra lại!", "TestOnlineSupport")
+                MyHoanThanh.Show("Lỗi, không thể cập nhật service. Hãy kiếm tra lại!", "TestOnlineSupport")
 
             End If
         End If

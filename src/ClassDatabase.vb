@@ -31,7 +31,7 @@ Module ClassDatabase
         Catch ex As Exception
             DBConn.Close()
             DBConn.Dispose()
-            Dim ketqua = MyError.Show("Lỗi kết nối hoặc tên trùng, hãy xem trợ giúp!", "TestOnlineSupport")
+            MyError.Show("Lỗi kết nối hoặc tên trùng, hãy xem trợ giúp!", "TestOnlineSupport")
         End Try
     End Sub
 

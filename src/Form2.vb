@@ -107,7 +107,6 @@ Public Class Form2
     End Sub
 
     Private Sub Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel.Click
-        Dim Result As DialogResult = DialogResult.Cancel
         Me.Dispose()
     End Sub
     Private Sub MsgBox_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -16,7 +16,7 @@ Public Class FormThemCauHoi
             Else
                 ' An empty box, or pasted text that is no number, shows a message and puts focus
                 ' back in the box instead of adding rows.
-                Dim vitu35 As System.Windows.Forms.DialogResult = MyDongYHuyBo_3.Show("Bạn chưa nhập số câu hỏi ?", "TestOnlineSupport")
+                MyDongYHuyBo_3.Show("Bạn chưa nhập số câu hỏi ?", "TestOnlineSupport")
                 TextSoCauHoi.Focus()
             End If
         End If
@@ -47,7 +47,7 @@ Public Class FormThemCauHoi
             FormMain.Start_AddRow(soCauHoi)
             btThem.Enabled = True
         Else
-            Dim vitu35 As System.Windows.Forms.DialogResult = MyDongYHuyBo_3.Show("Bạn chưa nhập số câu hỏi ?", "TestOnlineSupport")
+            MyDongYHuyBo_3.Show("Bạn chưa nhập số câu hỏi ?", "TestOnlineSupport")
             TextSoCauHoi.Focus()
         End If
     End Sub

@@ -38,10 +38,8 @@ Public Class FormXemLai
     End Sub
     Public Sub LoadTemPlate()
         Try
-            Dim pathpart As String = System.IO.Directory.GetCurrentDirectory.ToString & "\DeThi\Mau nhap lieu 8 opt.dat"
-            Dim CurrentFolder As String = System.IO.Directory.GetCurrentDirectory.ToString
+            Dim pathpart As String = System.IO.Directory.GetCurrentDirectory & "\DeThi\Mau nhap lieu 8 opt.dat"
             Dim newpath As String = ThongTin.pathBin
-            Dim name As Integer = 0
             If Not System.IO.Directory.Exists(newpath) Then
                 System.IO.Directory.CreateDirectory(newpath)
             End If
@@ -289,7 +287,7 @@ Public Class FormXemLai
                 ' stays disabled until it ends.
                 Thre()
             Else
-                Dim btn As System.Windows.Forms.DialogResult = MyDongYHuyBo_3.Show("Bạn chưa chọn tệp tin nào!", "")
+                MyDongYHuyBo_3.Show("Bạn chưa chọn tệp tin nào!", "")
             End If
         Catch ex As Exception
         End Try

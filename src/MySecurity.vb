@@ -80,8 +80,6 @@ Public Class MySecurity
 
             fsOutput.SetLength(0)
             Dim bytBuffer(4096) As Byte
-            Dim lInTotal As Long = 0
-            Dim lOutTotal As Long = fsInput.Length
             Dim bytesRead As Integer
 
             Dim RMCrypto As New System.Security.Cryptography.RijndaelManaged
@@ -131,8 +129,6 @@ Public Class MySecurity
             Dim fsOutput As New MemoryStream()
             fsOutput.SetLength(0)
             Dim bytBuffer(4096) As Byte
-            Dim lInTotal As Long = 0
-            Dim lOutTotal As Long = fsInput.Length
             Dim bytesRead As Integer
 
             Dim RMCrypto As New System.Security.Cryptography.RijndaelManaged
