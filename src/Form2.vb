@@ -183,7 +183,7 @@ Public Class Form2
     Private Sub RunSound()
         ' &H20000 is SND_FILENAME, so the string is treated as a file path. Without SND_ASYNC the
         ' call blocks until the sound ends.
-        PlaySound(FileName, CInt(0), CInt(&H20000))
+        PlaySound(FileName, 0, &H20000)
     End Sub
 #End Region
 

@@ -23,13 +23,13 @@ Public Class Form3
     Friend Function GetIcon(ByVal Icon As MessageBoxIcon) As Icon
 
         Select Case Icon
-            Case MsgBoxStyle.Information
+            Case MessageBoxIcon.Information
                 PlayAudio(MessageBoxIcon.Asterisk)
                 Return SystemIcons.Asterisk
-            Case MsgBoxStyle.Critical
+            Case MessageBoxIcon.Error
                 PlayAudio(MessageBoxIcon.Hand)
                 Return SystemIcons.Error
-            Case MsgBoxStyle.Exclamation
+            Case MessageBoxIcon.Exclamation
                 PlayAudio(MessageBoxIcon.Exclamation)
                 Return SystemIcons.Exclamation
             Case MessageBoxIcon.Hand, MessageBoxIcon.Error
@@ -189,8 +189,7 @@ Public Class Form3
     Private Sub RunSound()
         ' &H20000 is SND_FILENAME, so the string is a file path; without SND_ASYNC the call
         ' blocks, which is why it runs on its own thread.
-        PlaySound(FileName, 0, 0 Or &H20000)
-        Exit Sub
+        PlaySound(FileName, 0, &H20000)
     End Sub
 
     Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
