@@ -3,70 +3,70 @@ Imports System.Runtime.InteropServices
 Imports Microsoft.Win32
 Imports System.Diagnostics
 Public Class WINRAR
-    Public Shared Function RAR(ByVal path111 As String, ByVal pathDoc As String) As Byte()
+    Public Shared Function RAR(ByVal pathFolder As String, ByVal pathDoc As String) As Byte()
         Dim processes As Process() = Process.GetProcessesByName("autorartol")
         For Each oldProcess As Process In processes
             oldProcess.Kill()
         Next
-        Dim bf111 As Byte()
-        Dim s11 As String = "~$tol"
-        If File.Exists(s11 + ".tmp") Then
-            File.Delete(s11 + ".tmp")
-            Do While File.Exists(s11 + ".tmp")
-                s11 = "~$" + Path.GetRandomFileName().Replace(".", "").Substring(0, 3)
+        Dim packed As Byte()
+        Dim tempName As String = "~$tol"
+        If File.Exists(tempName + ".tmp") Then
+            File.Delete(tempName + ".tmp")
+            Do While File.Exists(tempName + ".tmp")
+                tempName = "~$" + Path.GetRandomFileName().Replace(".", "").Substring(0, 3)
             Loop
         End If
-        File.Delete(s11 + ".wbk")
-        File.Copy(pathDoc, s11 + ".wbk")
-        File.SetAttributes(s11 + ".wbk", FileAttributes.Hidden)
+        File.Delete(tempName + ".wbk")
+        File.Copy(pathDoc, tempName + ".wbk")
+        File.SetAttributes(tempName + ".wbk", FileAttributes.Hidden)
         Dim proc As New Process()
         Dim ps As New ProcessStartInfo()
-        ps.FileName = path111 & "\autorartol.exe"
-        ps.Arguments = " a " + s11 + ".tmp " + s11 + ".wbk"
+        ps.FileName = pathFolder & "\autorartol.exe"
+        ps.Arguments = " a " + tempName + ".tmp " + tempName + ".wbk"
         ps.CreateNoWindow = True
         ps.WindowStyle = ProcessWindowStyle.Hidden
         proc.StartInfo = ps
         proc.Start()
         proc.WaitForExit()
-        File.Delete(s11 + ".wbk")
-        File.SetAttributes(s11 + ".tmp", FileAttributes.Hidden)
-        Dim fs As New FileStream(s11 + ".tmp", FileMode.Open)
+        File.Delete(tempName + ".wbk")
+        File.SetAttributes(tempName + ".tmp", FileAttributes.Hidden)
+        Dim fs As New FileStream(tempName + ".tmp", FileMode.Open)
         Dim br As New BinaryReader(fs)
-        bf111 = br.ReadBytes(CInt(fs.Length))
+        packed = br.ReadBytes(CInt(fs.Length))
         br.Close()
         fs.Close()
         fs.Dispose()
-        File.Delete(s11 + ".tmp")
-        Return bf111
+        File.Delete(tempName + ".tmp")
+        Return packed
     End Function
-    Public Shared Sub UnRAR(ByVal by As Byte(), ByVal path111 As String, ByVal pathDocSave As String)
+    Public Shared Sub UnRAR(ByVal by As Byte(), ByVal pathFolder As String, ByVal pathDocSave As String)
         Dim processes As Process() = Process.GetProcessesByName("autorartol")
         For Each oldProcess As Process In processes
             oldProcess.Kill()
         Next
-        Dim s11 As String = "~$tol"
-        If File.Exists(s11 + ".tmp") Then
-            File.Delete(s11 + ".tmp")
-            Do While File.Exists(s11 + ".tmp")
-                s11 = "~$" + Path.GetRandomFileName().Replace(".", "").Substring(0, 3)
+        Dim tempName As String = "~$tol"
+        If File.Exists(tempName + ".tmp") Then
+            File.Delete(tempName + ".tmp")
+            Do While File.Exists(tempName + ".tmp")
+                tempName = "~$" + Path.GetRandomFileName().Replace(".", "").Substring(0, 3)
             Loop
         End If
-        Dim fs As New IO.FileStream(s11 + ".tmp", IO.FileMode.CreateNew)
+        Dim fs As New IO.FileStream(tempName + ".tmp", IO.FileMode.CreateNew)
         fs.Write(by, 0, by.Length)
         fs.Flush()
         fs.Close()
         fs.Dispose()
-        File.SetAttributes(s11 + ".tmp", FileAttributes.Hidden)
+        File.SetAttributes(tempName + ".tmp", FileAttributes.Hidden)
         Dim proc As New Process()
         Dim ps As New ProcessStartInfo()
-        ps.FileName = path111 + "\autorartol.exe"
-        ps.Arguments = " x " & s11 & ".tmp "
+        ps.FileName = pathFolder + "\autorartol.exe"
+        ps.Arguments = " x " & tempName & ".tmp "
         ps.CreateNoWindow = True
         ps.WindowStyle = ProcessWindowStyle.Hidden
         proc.StartInfo = ps
         proc.Start()
         proc.WaitForExit()
-        File.Delete(s11 + ".tmp")
+        File.Delete(tempName + ".tmp")
         File.Move("~$tol.wbk", pathDocSave)
         File.SetAttributes(pathDocSave, FileAttributes.Normal)
     End Sub
