@@ -4,7 +4,6 @@ Imports System.IO
 Imports System.Web
 Imports System.Data
 Imports System.Data.SqlClient
-Imports DBLiteUntil
 Public Class UploadProxy
     Public WebService As MyService.UploadService
     Public ChunkSize As Integer = 16384           ' Default chunk size is 16k.
