@@ -3,8 +3,8 @@ Module ChuanHoa
     Dim AR As ArrayList
     Dim ARCH As ArrayList
     ''' <summary>
-    ''' Must run before b or ChuanHoaTemplate, which test each character against AR. AR holds a to z
-    ''' in both cases plus the listed Vietnamese letters.
+    ''' Must run before ChuanHoaDapAn or ChuanHoaTemplate, which test each character against AR. AR
+    ''' holds a to z in both cases plus the listed Vietnamese letters.
     ''' </summary>
     Public Sub Format()
 
@@ -25,7 +25,7 @@ Module ChuanHoa
     ''' Keeps letters found in AR and joins them with commas. A "*" is kept only as the first
     ''' character and has no comma after it, so "*ab" gives "*a,b".
     ''' </summary>
-    Public Function b(ByVal chuoi As String) As String
+    Public Function ChuanHoaDapAn(ByVal chuoi As String) As String
         chuoi = chuoi.Trim
 
         Dim s As String = ""

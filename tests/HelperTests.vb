@@ -40,9 +40,9 @@ Public Class HelperTests
     <Fact>
     Public Sub ChuanHoaKeepsLettersAsItsCommentsSay()
         ChuanHoa.Format()
-        Assert.Equal("*a,b", ChuanHoa.b("*ab"))
-        Assert.Equal("a", ChuanHoa.b(" a "))
-        Assert.Equal("a,b,c", ChuanHoa.b("a*b1c"))
+        Assert.Equal("*a,b", ChuanHoa.ChuanHoaDapAn("*ab"))
+        Assert.Equal("a", ChuanHoa.ChuanHoaDapAn(" a "))
+        Assert.Equal("a,b,c", ChuanHoa.ChuanHoaDapAn("a*b1c"))
         Assert.Equal("ab", ChuanHoa.ChuanHoaTemplate(" a-b 1 "))
         Assert.Equal("Đápán", ChuanHoa.ChuanHoaTemplate("Đáp án*"))
     End Sub
