@@ -72,10 +72,10 @@ Public Class CauHinhService
     End Sub
 
     Private Sub txtPort_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPort.KeyPress
-        ' Only the digits and backspace, Chr(8), are let through.
+        ' Only the digits and backspace are let through.
         If Not ((e.KeyChar = "0") Or (e.KeyChar = "1") Or (e.KeyChar = "2") Or (e.KeyChar = "3") _
          Or (e.KeyChar = "4") Or (e.KeyChar = "5") Or (e.KeyChar = "6") Or (e.KeyChar = "7") _
-         Or (e.KeyChar = "8") Or (e.KeyChar = "9") Or (e.KeyChar = Chr(8))) Then
+         Or (e.KeyChar = "8") Or (e.KeyChar = "9") Or (e.KeyChar = vbBack)) Then
             e.Handled = True
         End If
     End Sub

@@ -37,11 +37,11 @@ Public Class FormKichHoat
     End Sub
 
     Private Sub txtDiem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiem.KeyPress
-        ' Only the digits 0-9 and backspace (Chr(8)) get through. Any other key is swallowed by
+        ' Only the digits 0-9 and backspace get through. Any other key is swallowed by
         ' setting Handled, so the score can still be left empty.
         If Not ((e.KeyChar = "0") Or (e.KeyChar = "1") Or (e.KeyChar = "2") Or (e.KeyChar = "3") Or (e.KeyChar = "4") _
                    Or (e.KeyChar = "5") Or (e.KeyChar = "6") Or (e.KeyChar = "7") Or (e.KeyChar = "8") Or (e.KeyChar = "9") _
-                   Or (e.KeyChar = Chr(8))) Then
+                   Or (e.KeyChar = vbBack)) Then
             e.Handled = True
 
         End If
@@ -53,7 +53,7 @@ Public Class FormKichHoat
         ' cleared to empty.
         If Not ((e.KeyChar = "0") Or (e.KeyChar = "1") Or (e.KeyChar = "2") Or (e.KeyChar = "3") Or (e.KeyChar = "4") _
                    Or (e.KeyChar = "5") Or (e.KeyChar = "6") Or (e.KeyChar = "7") Or (e.KeyChar = "8") Or (e.KeyChar = "9") _
-                   Or (e.KeyChar = Chr(8))) Then
+                   Or (e.KeyChar = vbBack)) Then
             e.Handled = True
 
         End If
